@@ -515,9 +515,9 @@ Public Class MainForm
                     Next
                 End If
             Catch
-                ' Reached on overflow. When the step is larger than bytToVal + 1, every matching
+                ' Reached on overflow. When the step is larger than bytToVal, every matching
                 ' byte is set to bytToVal.
-                If bytToVal - numPlus.Value + 1 < 0 Then
+                If bytToVal - numPlus.Value + 1 <= 0 Then
                     For i = 0 To bytPoganka.GetUpperBound(0) Step intThrough
                         If bytPoganka(i) >= bytFromVal AndAlso bytPoganka(i) <= bytToVal Then bytPoganka(i) = bytToVal
                     Next
@@ -545,8 +545,8 @@ Public Class MainForm
                     Next
                 Else 'нецикличекий уменьшающий метод
                     bytMinusStage = numMinus.Value
-                    ' Non-cyclic subtract clamps at the range bottom. If bytFromVal + step - 1
-                    ' goes above 255, the Byte overflows and control passes to the Catch.
+                    ' Non-cyclic subtract clamps at the range bottom. If bytFromVal + step reaches
+                    ' 256, the Byte overflows and control passes to the Catch.
                     bytMinusBottomBarrier = bytFromVal + bytMinusStage - 1
                     For i = 0 To bytPoganka.GetUpperBound(0) Step intThrough
                         If bytPoganka(i) >= bytFromVal AndAlso bytPoganka(i) <= bytToVal Then
@@ -560,9 +560,9 @@ Public Class MainForm
                 End If
 
             Catch
-                ' Reached on overflow. A barrier past 255 lies above every byte value, so every
-                ' matching byte is set to bytFromVal.
-                If bytFromVal + numMinus.Value - 1 > 255 Then
+                ' Reached on overflow. A barrier at or past 255 lies at or above every byte value,
+                ' so every matching byte is set to bytFromVal.
+                If bytFromVal + numMinus.Value - 1 >= 255 Then
                     For i = 0 To bytPoganka.GetUpperBound(0) Step intThrough
                         If bytPoganka(i) >= bytFromVal AndAlso bytPoganka(i) <= bytToVal Then bytPoganka(i) = bytFromVal
                     Next
