@@ -72,6 +72,16 @@ Module Driver
                End Sub
     End Function
 
+    ''' <summary>Answers Дополнительно…: cyclic or clamped, the load-time copy or the file on disk as source, then Принять.</summary>
+    Function Settings(cyclic As Boolean, copy As Boolean) As Action(Of Form)
+        Return Sub(dialog)
+                   Dim secondary As SecondaryForm = CType(dialog, SecondaryForm)
+                   If cyclic Then secondary.rbCycle.Checked = True Else secondary.rbFreeze.Checked = True
+                   If copy Then secondary.rbRAM.Checked = True Else secondary.rbROM.Checked = True
+                   secondary.btnOK.PerformClick()
+               End Sub
+    End Function
+
     ''' <summary>Every control of type T inside parent, at any depth.</summary>
     Function Controls(Of T As Control)(parent As Control) As IEnumerable(Of T)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) Controls(Of T)(c).Concat(If(TypeOf c Is T, {CType(c, T)}, {})))
