@@ -87,3 +87,16 @@ Module Driver
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) Controls(Of T)(c).Concat(If(TypeOf c Is T, {CType(c, T)}, {})))
     End Function
 End Module
+
+''' <summary>Tests that start on the program's main window, started without FirstValues.vp, and close it after.</summary>
+Public MustInherit Class ProgramTests
+    <SetUp>
+    Public Sub Open()
+        Start(Nothing, Press("OK"))
+    End Sub
+
+    <TearDown>
+    Public Sub Close()
+        Finish()
+    End Sub
+End Class

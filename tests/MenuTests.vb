@@ -1,15 +1,7 @@
 ''' <summary>Jobs 6 to 10: the diagram menu, Дополнительно…, the start-up settings, hex byte values, about.</summary>
 <TestFixture>
 Public Class MenuTests
-    <SetUp>
-    Public Sub Open()
-        Start(Nothing, Press("OK"))
-    End Sub
-
-    <TearDown>
-    Public Sub Close()
-        Finish()
-    End Sub
+    Inherits ProgramTests
 
     ''' <summary>Loads a file of length bytes and marks 20..39 blue in the diagram.</summary>
     Private Sub LoadAndMark(length As Integer)

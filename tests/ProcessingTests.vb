@@ -1,20 +1,12 @@
 ''' <summary>Jobs 3, 4 and 5: processing a range, the question that follows, restoring the file.</summary>
 <TestFixture>
 Public Class ProcessingTests
+    Inherits ProgramTests
+
     ''' <summary>The answer that leaves the diagram as it is.</summary>
     Private ReadOnly Leave As Action(Of Form) = Press("Не вносить изменений в диаграмму")
     ''' <summary>The bytes 0 to 255, one each.</summary>
     Private ReadOnly Values() As Byte = Enumerable.Range(0, 256).Select(Function(v) CByte(v)).ToArray()
-
-    <SetUp>
-    Public Sub Open()
-        Start(Nothing, Press("OK"))
-    End Sub
-
-    <TearDown>
-    Public Sub Close()
-        Finish()
-    End Sub
 
     ''' <summary>Sets the address fields and presses "Запоганить участок".</summary>
     Private Function Process(first As Integer, last As Integer, ParamArray answers() As Action(Of Form)) As List(Of String)
