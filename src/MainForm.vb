@@ -682,6 +682,8 @@ Public Class MainForm
             grTemp.DrawString(s, fTemp, Brushes.Black, 56 - s.Length * 8, 3 + i * 16)
             grTemp.DrawString((aDiag(i) - 1).ToString, fTemp, Brushes.Black, 94, 3 + i * 16)
         Next
+        fTemp.Dispose()
+        grTemp.Dispose()
     End Sub
     Private Sub panDiag2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles panDiag2.Paint
         Dim grTemp As Graphics = panDiag2.CreateGraphics
@@ -717,6 +719,8 @@ Public Class MainForm
             grTemp.DrawLine(Pens.Black, 62, i + HeightOfArea \ 2, 63, i + HeightOfArea \ 2)
         Next
         grTemp.DrawLine(Pens.Black, 68, 5 * HeightOfArea + 16, 74, 5 * HeightOfArea + 16)
+        fTemp.Dispose()
+        grTemp.Dispose()
     End Sub
     Private Sub panDiag2_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles panDiag2.SizeChanged
         ' The panel is anchored top and bottom, and the scale depends on the form height, so a
