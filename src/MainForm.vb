@@ -31,11 +31,11 @@ Public Class MainForm
 #Region "Кнопки в строке меню"
     ''' <summary>загрузка файла для работы</summary>
     Private Sub msLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles msLoad.Click
-        Dim qfOFD As OpenFileDialog = New OpenFileDialog
-        qfOFD.Filter = "Все файлы|*.*|NES (*.nes)|*.nes|GameBoy (*.gb, *.gbc)|*.gb; *.gbc|SNES (*.smc, *.fig)|*.smc; *.fig|Sega Genesis (*.smd, *.bin)|*.smd; *.bin|GBA (*.gba)|*.gba"
-        If qfOFD.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        Dim ofdFile As OpenFileDialog = New OpenFileDialog
+        ofdFile.Filter = "Все файлы|*.*|NES (*.nes)|*.nes|GameBoy (*.gb, *.gbc)|*.gb; *.gbc|SNES (*.smc, *.fig)|*.smc; *.fig|Sega Genesis (*.smd, *.bin)|*.smd; *.bin|GBA (*.gba)|*.gba"
+        If ofdFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
             '* проверка длины файла. Закрытие, если он пустой
-            FileOpen(9, qfOFD.FileName, OpenMode.Binary)
+            FileOpen(9, ofdFile.FileName, OpenMode.Binary)
             ' An empty file would leave UBaROM at -1 and give the address fields a negative
             ' Maximum.
             If LOF(9) = 0 Then
@@ -43,7 +43,7 @@ Public Class MainForm
                 FileClose(9)
                 Exit Sub
             Else
-                myFileName = qfOFD.FileName
+                myFileName = ofdFile.FileName
             End If
             '* загрузка файла в память
             UBaROM = LOF(9) - 1
@@ -84,11 +84,11 @@ Public Class MainForm
     '* сохранение файла диаграммы
     Private Sub msSaveDiag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles msSaveDiag.Click
         Dim i As Integer
-        Dim sfrbDiag As SaveFileDialog = New SaveFileDialog
-        sfrbDiag.Filter = "Файлы сохранённых диаграмм (*.vpDiag)|*.vpDiag|Все файлы|*.*"
-        sfrbDiag.FileName = "Results.vpDiag"
-        If sfrbDiag.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            FileOpen(9, sfrbDiag.FileName, OpenMode.Output)
+        Dim sfdDiag As SaveFileDialog = New SaveFileDialog
+        sfdDiag.Filter = "Файлы сохранённых диаграмм (*.vpDiag)|*.vpDiag|Все файлы|*.*"
+        sfdDiag.FileName = "Results.vpDiag"
+        If sfdDiag.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            FileOpen(9, sfdDiag.FileName, OpenMode.Output)
             ' A diagram file holds the 26 setting lines from subSaveTuning, followed by aDiag with
             ' one value per line.
             Call subSaveTuning()
@@ -96,7 +96,7 @@ Public Class MainForm
                 PrintLine(9, aDiag(i).ToString)
             Next i
             FileClose(9)
-            lbReport.Text = "Диаграмма сохранена в файл" & vbCrLf & sfrbDiag.FileName
+            lbReport.Text = "Диаграмма сохранена в файл" & vbCrLf & sfdDiag.FileName
         End If
     End Sub
     '* загрузка диаграммы большая
@@ -595,32 +595,32 @@ Public Class MainForm
         panDiag1.Height = aDiag.GetUpperBound(0) * 16 + 17
         panDiag1.Refresh()
         panDiag2.Refresh()
-        Dim lbDone As String = "Запоганен участок" & vbCrLf & _
+        Dim strDone As String = "Запоганен участок" & vbCrLf & _
         "с " & numHexFrom.Text & " h (" & intFromDec.ToString & " d)" & vbCrLf & _
         "по " & numHexTo.Text & " h (" & intToDec.ToString & " d)" & vbCrLf
         If chbThrough.Checked Then
-            lbDone += "только каждый " & intThrough.ToString
+            strDone += "только каждый " & intThrough.ToString
             ' Russian ordinal suffix: 9..21 all take -ый. Otherwise the last digit decides; for
             ' example, 2 gives -ой, 3 gives -ий and 25 gives -ый.
             If intThrough >= 9 AndAlso intThrough <= 21 Then
-                lbDone += "-ый байт" & vbCrLf
+                strDone += "-ый байт" & vbCrLf
             Else
                 Select Case intThrough Mod 10
                     Case 2, 6, 7, 8
-                        lbDone += "-ой байт" & vbCrLf
+                        strDone += "-ой байт" & vbCrLf
                     Case 3
-                        lbDone += "-ий байт" & vbCrLf
+                        strDone += "-ий байт" & vbCrLf
                     Case Else
-                        lbDone += "-ый байт" & vbCrLf
+                        strDone += "-ый байт" & vbCrLf
                 End Select
             End If
         Else
-            lbDone += "обработка сплошная" & vbCrLf
+            strDone += "обработка сплошная" & vbCrLf
         End If
         If qfReconstruction Then
-            lbDone += "(участок восстановлен)"
+            strDone += "(участок восстановлен)"
         Else
-            lbDone += "(участок не восстановлен)"
+            strDone += "(участок не восстановлен)"
         End If
         ' This moves the address fields to a neighbouring range. Example: after 100..199, case 1
         ' with qfnum1 = 100 selects 200..299, and case 2 with qfnum2 = 50 selects 50..99.
@@ -636,7 +636,7 @@ Public Class MainForm
                 numDecFrom.Value = 0
                 numDecTo.Value = 0
         End Select
-        lbReport.Text = lbDone
+        lbReport.Text = strDone
 
     End Sub
 #End Region
@@ -675,10 +675,10 @@ Public Class MainForm
             ' because Choose returns Nothing otherwise.
             grTemp.DrawRectangle(Pens.Black, 61, i * 16 - 16, 32, 32)
             grTemp.FillRectangle(Choose(aDiag(i - 1), Brushes.DodgerBlue, Brushes.Lime, Brushes.Red, Brushes.Yellow, Brushes.Gray, Brushes.LightGray), 62, i * 16 - 15, 31, 31)
-            s = Hex(aDiag(i - 2)).ToString
+            s = Hex(aDiag(i - 2))
             grTemp.DrawString(s, fTemp, Brushes.Black, 56 - s.Length * 8, i * 16 - 18)
             grTemp.DrawString(aDiag(i - 2).ToString, fTemp, Brushes.Black, 94, i * 16 - 18)
-            s = Hex(aDiag(i) - 1).ToString
+            s = Hex(aDiag(i) - 1)
             grTemp.DrawString(s, fTemp, Brushes.Black, 56 - s.Length * 8, 3 + i * 16)
             grTemp.DrawString((aDiag(i) - 1).ToString, fTemp, Brushes.Black, 94, 3 + i * 16)
         Next
@@ -687,31 +687,31 @@ Public Class MainForm
     End Sub
     Private Sub panDiag2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles panDiag2.Paint
         Dim grTemp As Graphics = panDiag2.CreateGraphics
-        Dim HeightAaD, HeightOfArea, i, AreaPosition, AreaHeight As Integer
+        Dim HeightOfScale, HeightOfArea, i, AreaPosition, AreaHeight As Integer
         ' The scale height is rounded down to a multiple of 20 so that a tenth and a half-tenth
         ' are whole pixels. A form height of 452 gives 400.
-        HeightAaD = ((Me.Height - 52) \ 20) * 20
-        grTemp.DrawRectangle(Pens.Black, 61, 16, 32, HeightAaD)
+        HeightOfScale = ((Me.Height - 52) \ 20) * 20
+        grTemp.DrawRectangle(Pens.Black, 61, 16, 32, HeightOfScale)
         Dim fTemp As Font = New Font("courier", 10)
         grTemp.DrawString("hex            dec", fTemp, Brushes.Black, 6, 0)
         Dim line As String
-        Dim TheBiggestBaR As Integer = aDiag(aDiag.GetUpperBound(0))
-        HeightOfArea = HeightAaD - 1
+        Dim LengthOfFile As Integer = aDiag(aDiag.GetUpperBound(0))
+        HeightOfArea = HeightOfScale - 1
         For i = 2 To aDiag.GetUpperBound(0) Step 2
             ' This scales addresses to pixels. Example: file length 1000, scale 400 and start 250
             ' give floor(0.25 * 399 + 17) = 116.
-            AreaPosition = Math.Floor((CSng(aDiag(i - 2)) / TheBiggestBaR) * HeightOfArea + 17)
+            AreaPosition = Math.Floor((CSng(aDiag(i - 2)) / LengthOfFile) * HeightOfArea + 17)
             ' The height is rounded up so that even a one-byte region gets at least one pixel.
-            AreaHeight = Math.Ceiling((CSng(aDiag(i) - aDiag(i - 2)) / TheBiggestBaR) * HeightOfArea)
+            AreaHeight = Math.Ceiling((CSng(aDiag(i) - aDiag(i - 2)) / LengthOfFile) * HeightOfArea)
             grTemp.FillRectangle(Choose(aDiag(i - 1), Brushes.DodgerBlue, Brushes.Lime, Brushes.Red, Brushes.Yellow, Brushes.Gray, Brushes.LightGray), 62, AreaPosition, 31, AreaHeight)
-            line = Hex(aDiag(i - 2)).ToString
+            line = Hex(aDiag(i - 2))
             grTemp.DrawString(line, fTemp, Brushes.Black, 56 - line.Length * 8, AreaPosition - 2)
             grTemp.DrawString(aDiag(i - 2).ToString, fTemp, Brushes.Black, 94, AreaPosition - 2)
-            line = Hex(aDiag(i) - 1).ToString
+            line = Hex(aDiag(i) - 1)
             grTemp.DrawString(line, fTemp, Brushes.Black, 56 - line.Length * 8, AreaPosition + AreaHeight - 14)
             grTemp.DrawString((aDiag(i) - 1).ToString, fTemp, Brushes.Black, 94, AreaPosition + AreaHeight - 14)
         Next
-        HeightOfArea = HeightAaD / 10
+        HeightOfArea = HeightOfScale / 10
         ' Ten ticks mark each tenth of the scale, with short half-ticks between them. With a scale
         ' of 400 they fall at 16, 56, ... 376.
         For i = 16 To 9 * HeightOfArea + 16 Step HeightOfArea
