@@ -1,7 +1,7 @@
 Public Class QuestionForm
     Dim NewColor As Integer = 0 '0-ничего не сделано, 1-синий и проч.
-    Dim vDecFrom As Integer = CInt(MainForm.numDecFrom.Value)
-    Dim vDecTo As Integer = CInt(MainForm.numDecTo.Value)
+    Dim vDecFrom As Integer = MainForm.numDecFrom.Value
+    Dim vDecTo As Integer = MainForm.numDecTo.Value
 
     Private Sub QuestionForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim MaxByte As Integer = aROM.GetUpperBound(0)
@@ -37,7 +37,7 @@ Public Class QuestionForm
                 num2.Value = vDecFrom
             End If
         End If
-        Choose(qfrb, rb1, rb2, rb3, rb4).checked = True
+        Choose(qfrb, rb1, rb2, rb3, rb4).Checked = True
 
         If qfHex Then
             rbHex.Checked = True
@@ -120,14 +120,14 @@ Public Class QuestionForm
         If Not NewColor = 0 Then
             Dim temp(aDiag.GetUpperBound(0) + 4) As Integer
             Dim j As Integer = 0
-            Dim M As Boolean = True 'проверка - поиск лишь 1го старого цвета
+            Dim bNewNotPlaced As Boolean = True 'проверка - поиск лишь 1го старого цвета
             For i As Integer = 2 To aDiag.GetUpperBound(0) Step 2
 
                 If aDiag(i) < vDecFrom Then
                     temp(j + 1) = aDiag(i - 1)
                     temp(j + 2) = aDiag(i)
                     j += 2
-                ElseIf M Then 'если в этом блоке будет диапазон ненужного цвета - то он будет вырезан
+                ElseIf bNewNotPlaced Then 'если в этом блоке будет диапазон ненужного цвета - то он будет вырезан
                     If Not vDecFrom = 0 Then 'проверка 1го цвета (нед.) на наличие в диаграмме и присоединения к нему в фикс. цвета
                         temp(j + 1) = aDiag(i - 1)
                         temp(j + 2) = vDecFrom
@@ -137,7 +137,7 @@ Public Class QuestionForm
                     temp(j + 2) = vDecTo + 1
                     j += 2
                     i -= 2
-                    M = False
+                    bNewNotPlaced = False
                 Else
 
                     If aDiag(i) > vDecTo + 1 Then 'если в этом блоке остатки диапазона ненужного цвета - то из будет присоединён к предыдущему
@@ -168,8 +168,8 @@ Public Class QuestionForm
             ReDim Preserve aDiag(j2)
         End If
 
-        qfnum1 = CInt(num1.Value)
-        qfnum2 = CInt(num2.Value)
+        qfnum1 = num1.Value
+        qfnum2 = num2.Value
         If rb1.Checked = True Then
             qfrb = 1
         ElseIf rb2.Checked = True Then
