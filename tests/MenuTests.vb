@@ -1,4 +1,4 @@
-''' <summary>Jobs 6 to 10: the diagram menu, Дополнительно…, the start-up settings, hex byte values, about.</summary>
+''' <summary>The diagram menu, Дополнительно…, the start-up settings, hex byte values, about.</summary>
 <TestFixture>
 Public Class MenuTests
     Inherits ProgramTests

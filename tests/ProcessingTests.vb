@@ -1,4 +1,4 @@
-''' <summary>Jobs 3, 4 and 5: processing a range, the question that follows, restoring the file.</summary>
+''' <summary>Processing a range, the question that follows, restoring the file.</summary>
 <TestFixture>
 Public Class ProcessingTests
     Inherits ProgramTests

@@ -1,4 +1,4 @@
-''' <summary>Jobs 1, 2, 11 and 12: start, load a file, exit, linked fields.</summary>
+''' <summary>Start, load a file, exit, linked fields.</summary>
 <TestFixture>
 Public Class StartTests
     <TearDown>
